@@ -1,0 +1,7 @@
+'//----------------------------------------------------------------------'//
+'　Rendalor Makerの「frmMain.vb」.
+'//----------------------------------------------------------------------'//
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+End Class
