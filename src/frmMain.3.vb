@@ -12,10 +12,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' frmMain_Closing has already asked about unsaved changes, so the user is not asked twice.
         ' SetInitialFile and the size save below still run when the close is cancelled.
-        If CheckChanged() = System.Windows.Forms.DialogResult.Cancel Then
-            e.Cancel = True
-        End If
         SetInitialFile()
         ' Size is saved only in the Normal state, so minimized or maximized dimensions are never
         ' stored.

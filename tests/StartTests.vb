@@ -44,6 +44,12 @@ Public Class StartTests
             Invoke(f, "OnClosing", e)
         End Using
         Assert.True(e.Cancel)
+
+        ' The closing of the form itself asks no second time.
+        Using ui As New Answers()
+            Invoke(f, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
+            Assert.Empty(ui.Seen)
+        End Using
         f.Hide()
     End Sub
 End Class
