@@ -404,11 +404,7 @@ Public Class frmDesign
         End If
     End Sub
 
-    ''' <summary>
-    ''' This method has no Handles clause, and no AddHandler in this class refers to it. Editing the
-    ''' top margin therefore does not set blnDChanged or enable MenuItemDSave.
-    ''' </summary>
-    Private Sub nudLabelMarginTop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLabelMarginTop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLabelMarginTop.ValueChanged
         If strDesignFile <> "" Then
             blnDChanged = True
             MenuItemDSave.Enabled = True
@@ -416,10 +412,9 @@ Public Class frmDesign
     End Sub
 
     ''' <summary>
-    ''' The same holds for the left margin. CheckBoxTDPadding and UpDownTDPadding have no change
-    ''' handlers here either.
+    ''' CheckBoxTDPadding and UpDownTDPadding have no change handlers here.
     ''' </summary>
-    Private Sub nudLabelMarginLeft_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLabelMarginLeft_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLabelMarginLeft.ValueChanged
         If strDesignFile <> "" Then
             blnDChanged = True
             MenuItemDSave.Enabled = True

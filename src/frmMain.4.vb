@@ -350,14 +350,15 @@ Partial Public Class frmMain
                         Select Case bytOutputOrg
                             Case 1
                                 ' The two parts are joined with &nbsp; so they stay on one line.
-                                ' "(なし)" is removed after encoding, which leaves those characters
-                                ' unchanged, so the Replace still matches.
-                                sOrg(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(3).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(4).Text), "(なし)", "")
+                                ' "(なし)" is removed in its encoded form, so the Replace matches
+                                ' whether the encoder keeps those characters or writes them as
+                                ' numeric references (as Mono's does).
+                                sOrg(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(3).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(4).Text), HtmlText("(なし)"), "")
                             Case Else
                                 sOrg(Counter) = ""
                         End Select
 
-                        sPsn(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(1).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(2).Text), "(なし)", "")
+                        sPsn(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(1).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(2).Text), HtmlText("(なし)"), "")
                         sZipNum(Counter) = HtmlText(.Items.Item(i).SubItems(5).Text)
                         sAdd1(Counter) = HtmlText(.Items.Item(i).SubItems(6).Text)
 
@@ -377,12 +378,12 @@ Partial Public Class frmMain
 
                             Select Case bytOutputOrg
                                 Case 1
-                                    sOrg(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(3).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(4).Text), "(なし)", "")
+                                    sOrg(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(3).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(4).Text), HtmlText("(なし)"), "")
                                 Case Else
                                     sOrg(Counter) = ""
                             End Select
 
-                            sPsn(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(1).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(2).Text), "(なし)", "")
+                            sPsn(Counter) = Replace(HtmlText(.Items.Item(i).SubItems(1).Text) & "&nbsp;" & HtmlText(.Items.Item(i).SubItems(2).Text), HtmlText("(なし)"), "")
                             sZipNum(Counter) = HtmlText(.Items.Item(i).SubItems(5).Text)
                             sAdd1(Counter) = HtmlText(.Items.Item(i).SubItems(6).Text)
 

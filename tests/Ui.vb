@@ -4,7 +4,8 @@ Imports Microsoft.Win32
 ''' <summary>
 ''' Answers, in order, the modal dialogs and message boxes that a test's action opens: a WinForms
 ''' timer finds the topmost modal form and hands it to the next answer. A dialog with no answer
-''' left is cancelled, so a test never hangs. Seen holds each dialog's caption and message.
+''' left, or left open by its answer, is cancelled, so a test never hangs. Seen holds each dialog's
+''' caption and message.
 ''' </summary>
 Friend Class Answers
     Implements IDisposable
@@ -12,6 +13,7 @@ Friend Class Answers
     Private ReadOnly queue As New Queue(Of Action(Of Form))
     Private WithEvents timer As New Timer With {.Interval = 100}
     Private last As Form
+    Private answered As Date
     Public ReadOnly Seen As New List(Of String)
 
     Public Sub New(ParamArray answers() As Action(Of Form))
@@ -32,8 +34,18 @@ Friend Class Answers
         For Each f As Form In Application.OpenForms
             If f.Visible AndAlso f.Modal Then top = f
         Next
-        If top Is Nothing OrElse top Is last Then Return
+        If top Is Nothing Then Return
+        If top Is last Then
+            ' An answer that left its dialog open for five seconds has missed: cancel the dialog.
+            If (Date.Now - answered).TotalSeconds > 5 Then
+                Seen.Add("(left open)")
+                top.DialogResult = DialogResult.Cancel
+                answered = Date.Now
+            End If
+            Return
+        End If
         last = top
+        answered = Date.Now
         Dim msg = top.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance)
         Seen.Add(top.Text & "|" & If(msg Is Nothing, "", CStr(msg.GetValue(top))))
         If queue.Count = 0 Then
@@ -57,10 +69,15 @@ Friend Module Ui
 
     ''' <summary>Runs the step on the dialog, then clicks its button with this text.</summary>
     Function Press(text As String, Optional before As Action(Of Form) = Nothing) As Action(Of Form)
+        Return Tap(Function(f) Find(Of Button)(f, text), before)
+    End Function
+
+    ''' <summary>Runs the step on the dialog, then clicks the button or menu item that pick gives.</summary>
+    Function Tap(pick As Func(Of Form, Object), Optional before As Action(Of Form) = Nothing) As Action(Of Form)
         Return Sub(f)
                    If before IsNot Nothing Then before(f)
-                   Dim b = Find(Of Button)(f, text)
-                   f.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
+                   Dim target = pick(f)
+                   f.BeginInvoke(New MethodInvoker(Sub() CallByName(target, "PerformClick", CallType.Method)))
                End Sub
     End Function
 
