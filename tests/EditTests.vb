@@ -1,13 +1,9 @@
 Public Class EditTests
 
-    Private Const A As String = """A 太郎"",""様"","""",""(なし)"",""100-0001"",""東京都千代田区千代田"",""1-1"""
-    Private Const B As String = """B 花子"",""殿"",""(株)B"",""御中"",""530-0001"",""大阪府大阪市北区梅田"",""2-2"""
-    Private Const C As String = """C 次郎"",""先生"","""",""(なし)"",""104-0061"",""東京都中央区銀座"",""3-3"""
-
     <Fact>
     Sub RegisterNewAndDelete()
         Dim f = StartMain()
-        OpenBook(f, A, B)
+        OpenBook(f, EntryA, EntryB)
         f.btnNew.PerformClick()
         Assert.Equal("", f.txtPerson.Text & f.txtZipNum.Text & f.txtAddress1.Text & f.txtAddress2.Text & f.txtOrganization.Text)
         Assert.Equal("様", f.cmbPerson.Text)
@@ -70,7 +66,7 @@ Public Class EditTests
     <Fact>
     Sub MoveAndSortRenumber()
         Dim f = StartMain()
-        OpenBook(f, B, C, A)
+        OpenBook(f, EntryB, EntryC, EntryA)
         f.ListView1.Items(1).Checked = True
         f.ListView1.Items(1).Selected = True
         f.btnUp.PerformClick()
@@ -95,7 +91,7 @@ Public Class EditTests
     <Fact>
     Sub CheckAllAndOffFollowTheOutputCount()
         Dim f = StartMain()
-        OpenBook(f, A, B, C)
+        OpenBook(f, EntryA, EntryB, EntryC)
         f.CMenuCheckAll.PerformClick()
         Assert.Equal(3, f.ListView1.CheckedItems.Count)
         Assert.Equal("出力件数: 3", f.StatusBarPanel2.Text)
@@ -112,7 +108,7 @@ Public Class EditTests
     <Fact>
     Sub FindNextAndPreviousUntilTheEnd()
         Dim f = StartMain()
-        OpenBook(f, A, B, C)
+        OpenBook(f, EntryA, EntryB, EntryC)
         f.ListView1.Items(0).Selected = False
         f.MenuItemFind.PerformClick()
         Dim d = CType(f.OwnedForms.First(Function(o) TypeOf o Is dlgFind), dlgFind)

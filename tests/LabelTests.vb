@@ -107,10 +107,6 @@ End Class
 
 Public Class LabelTests
 
-    Private Const A As String = """A 太郎"",""様"","""",""(なし)"",""100-0001"",""東京都千代田区千代田"",""1-1"""
-    Private Const B As String = """B 花子"",""殿"",""(株)B"",""御中"",""530-0001"",""大阪府大阪市北区梅田"",""2-2"""
-    Private Const C As String = """C 次郎"",""先生"","""",""(なし)"",""104-0061"",""東京都中央区銀座"",""3-3"""
-
     Private Shared Function Make(f As frmMain, start As Integer, ByRef positions As Integer) As String
         Dim n As Integer
         Using ui As New Answers(Sub(d)
@@ -137,7 +133,7 @@ Public Class LabelTests
     <Fact>
     Sub CheckedEntriesFromTheStartPosition()
         Dim f = StartMain()
-        OpenBook(f, A, B, C)
+        OpenBook(f, EntryA, EntryB, EntryC)
         f.ListView1.Items(1).Checked = True
         Dim positions As Integer
         Dim html = Make(f, 3, positions)
@@ -154,7 +150,7 @@ Public Class LabelTests
     <Fact>
     Sub AllEntriesOnSheetsOfTheDesignSize()
         Dim f = StartMain()
-        OpenBook(f, A, B, C)
+        OpenBook(f, EntryA, EntryB, EntryC)
         intSDivision = 1
         intLDivision = 2
         Dim positions As Integer
@@ -171,7 +167,7 @@ Public Class LabelTests
     <Fact>
     Sub ShowInPrintBrowserOrTheChosenProgram()
         Dim f = StartMain()
-        OpenBook(f, A)
+        OpenBook(f, EntryA)
         Dim positions As Integer
         Make(f, 1, positions)
         bytUsedBrowser = 0

@@ -62,6 +62,11 @@ End Class
 
 Friend Module Ui
 
+    ' Three address-book lines in the program's format.
+    Public Const EntryA As String = """A 太郎"",""様"","""",""(なし)"",""100-0001"",""東京都千代田区千代田"",""1-1"""
+    Public Const EntryB As String = """B 花子"",""殿"",""(株)B"",""御中"",""530-0001"",""大阪府大阪市北区梅田"",""2-2"""
+    Public Const EntryC As String = """C 次郎"",""先生"","""",""(なし)"",""104-0061"",""東京都中央区銀座"",""3-3"""
+
     ''' <summary>Closes the dialog with the result, as its button would.</summary>
     Function Reply(result As DialogResult) As Action(Of Form)
         Return Sub(f) f.DialogResult = result
