@@ -19,7 +19,7 @@ Public Class dlgZipNum
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim strKey As String
-        Dim strFile, strLine As String
+        Dim strFile, strLine, strAddress As String
         Dim f() As String
 
         If RadioButton1.Checked Then
@@ -43,11 +43,12 @@ Public Class dlgZipNum
                         ' (2)郵便番号, (6)都道府県, (7)市区町村, (8)町域
                         f = Split(Replace(strLine, """", ""), ",")
                         If f.Length > 8 Then
+                            strAddress = f(6) & f(7) & f(8)
                             If (RadioButton1.Checked And f(2).StartsWith(strKey)) Or _
-                               (RadioButton2.Checked And (f(6) & f(7) & f(8)).Contains(strKey)) Then
+                               (RadioButton2.Checked And strAddress.Contains(strKey)) Then
                                 lstCode.Add(f(2))
-                                lstAddress.Add(f(6) & f(7) & f(8))
-                                ListBox1.Items.Add(FormatZip(f(2)) & "  " & f(6) & f(7) & f(8))
+                                lstAddress.Add(strAddress)
+                                ListBox1.Items.Add(FormatZip(f(2)) & "  " & strAddress)
                             End If
                         End If
                     Next
