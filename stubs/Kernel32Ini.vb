@@ -34,12 +34,12 @@ Public Module Kernel32Ini
         Dim lines As New List(Of String)
         If File.Exists(lpFileName) Then lines.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
         Dim entry As String = lpKeyName & "=" & lpString
-        Dim section As Integer = FindSection(lines.ToArray(), lpAppName)
+        Dim section As Integer = FindSection(lines, lpAppName)
         If section < 0 Then
             lines.Add("[" & lpAppName & "]")
             lines.Add(entry)
         Else
-            Dim i As Integer = FindKey(lines.ToArray(), section, lpKeyName)
+            Dim i As Integer = FindKey(lines, section, lpKeyName)
             If i >= 0 Then
                 lines(i) = entry
             Else
@@ -57,17 +57,17 @@ Public Module Kernel32Ini
     End Function
 
     ''' <summary>Index of the line "[name]", compared without case as Windows does; -1 if none.</summary>
-    Private Function FindSection(ByVal lines As String(), ByVal name As String) As Integer
-        For i As Integer = 0 To lines.Length - 1
+    Private Function FindSection(ByVal lines As IList(Of String), ByVal name As String) As Integer
+        For i As Integer = 0 To lines.Count - 1
             If String.Equals(lines(i).Trim(), "[" & name & "]", StringComparison.OrdinalIgnoreCase) Then Return i
         Next
         Return -1
     End Function
 
     ''' <summary>Index of the line "key=..." inside the section that starts at line section; -1 if none.</summary>
-    Private Function FindKey(ByVal lines As String(), ByVal section As Integer, ByVal key As String) As Integer
+    Private Function FindKey(ByVal lines As IList(Of String), ByVal section As Integer, ByVal key As String) As Integer
         If section < 0 Then Return -1
-        For i As Integer = section + 1 To lines.Length - 1
+        For i As Integer = section + 1 To lines.Count - 1
             Dim s As String = lines(i).Trim()
             If s.StartsWith("[") Then Exit For
             Dim eq As Integer = s.IndexOf("="c)
