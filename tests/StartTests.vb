@@ -45,6 +45,14 @@ Public Class StartTests
         End Using
         Assert.True(e.Cancel)
 
+        ' Yes with no file name yet, then the Save As dialog cancelled: nothing was saved, so stay.
+        e = New ComponentModel.CancelEventArgs
+        Using ui As New Answers(Reply(DialogResult.Yes), Reply(DialogResult.Cancel))
+            Invoke(f, "OnClosing", e)
+            Assert.Equal(0, ui.Remaining)
+        End Using
+        Assert.True(e.Cancel)
+
         ' The closing of the form itself asks no second time.
         Using ui As New Answers()
             Invoke(f, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
