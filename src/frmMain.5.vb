@@ -731,10 +731,13 @@ Partial Public Class frmMain
 
                 ' タイトルの設定
                 .Title = "住所録ファイルを開く"
-                ' strCsvFileName is replaced only when the user confirms with OK.
+                ' strCsvFileName is replaced only when the user confirms with OK; a cancel leaves
+                ' the open address book as it is.
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     ' CSVファイルパスをセット
                     strCsvFileName = .FileName
+                Else
+                    Return
                 End If
             End With
 

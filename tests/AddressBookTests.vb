@@ -36,7 +36,7 @@ Public Class AddressBookTests
     End Sub
 
     <Fact>
-    Sub NewAsksAboutUnsavedChanges()
+    Sub NewAndOpenAskAboutUnsavedChanges()
         Dim f = StartMain()
         OpenBook(f, """A"",""様"","""","""","""","""",""""")
         SetField(f, "blnChanged", True)
@@ -45,6 +45,16 @@ Public Class AddressBookTests
             Assert.Equal("変更確認|変更を保存しますか?", ui.Seen(0))
         End Using
         Assert.Equal(1, f.ListView1.Items.Count)
+
+        ' Open without saving, then the file dialog cancelled: the book stays as it is.
+        f.btnNew.PerformClick()
+        f.txtPerson.Text = "B"
+        f.btnRegist.PerformClick()
+        Using ui As New Answers(Reply(DialogResult.No), Reply(DialogResult.Cancel))
+            f.MenuItemOpenFile.PerformClick()
+            Assert.Equal(0, ui.Remaining)
+        End Using
+        Assert.Equal(2, f.ListView1.Items.Count)
         Using ui As New Answers(Reply(DialogResult.No))
             f.MenuItemNewFile.PerformClick()
         End Using
