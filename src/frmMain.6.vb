@@ -205,9 +205,8 @@ Partial Public Class frmMain
     'ヘルプ
     Private Sub MenuItemShowHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemShowHelp.Click
         Try
-            ' The relative path is resolved against the current directory, not the program folder
-            ' as for Readme.txt.
-            Help.ShowHelp(New System.Windows.Forms.Control, ".\halmakerEx.chm")
+            ' In the program folder, as for Readme.txt.
+            Help.ShowHelp(New System.Windows.Forms.Control, Application.StartupPath & "\halmakerEx.chm")
 
         Catch ex As Exception
             Dim MsgReturn As Integer

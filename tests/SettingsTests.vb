@@ -36,6 +36,30 @@ End Class
 Public Class HelpTests
 
     <Fact>
+    Sub HelpFileFromTheProgramFolderWhereverTheProgramRuns()
+        Dim viewer = IO.Path.Combine(strAppDataPath, "viewer")
+        Dim shown = viewer & ".txt"
+        File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & shown & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & viewer).WaitForExit()
+        Dim f = StartMain()
+        Dim current = Environment.CurrentDirectory
+        Try
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
+            Environment.CurrentDirectory = strMyDocPath
+            f.MenuItemShowHelp.PerformClick()
+            For i = 1 To 50
+                If File.Exists(shown) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal(IO.Path.Combine(Application.StartupPath, "halmakerEx.chm"), File.ReadAllText(shown).Trim())
+        Finally
+            Environment.CurrentDirectory = current
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+            f.Hide()
+        End Try
+    End Sub
+
+    <Fact>
     Sub WebSiteGoesToTheDefaultBrowserAndAFailureIsReported()
         Dim bin = IO.Path.Combine(strAppDataPath, "bin")
         Directory.CreateDirectory(bin)
