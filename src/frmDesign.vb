@@ -187,7 +187,7 @@ Public Class frmDesign
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
 
-        ' CheckDChanged returns Cancel only when its save attempt throws; SetValues is then
+        ' CheckDChanged returns Cancel only when its save attempt fails; SetValues is then
         ' skipped and the dialog stays open. With nothing to save it returns the default value,
         ' which is not Cancel.
         If CheckDChanged() = Windows.Forms.DialogResult.Cancel Then Exit Sub
@@ -482,6 +482,8 @@ Public Class frmDesign
                 l = WritePrivateProfileString("Design", "TDP", "0", s)
             End If
             l = WritePrivateProfileString("Design", "LineInterval", UpDownTDPadding.Text, s)
+            ' WritePrivateProfileString returns 0 when the file cannot be written.
+            If l = 0 Then Throw New System.IO.IOException(s & " に書き込めませんでした.")
             ' Dir returns just the file name of an existing path, so the title reads e.g. デザイン
             ' [sample.dfl].
             Me.Text = "デザイン [" & Dir(strDesignFile) & "]"
@@ -598,7 +600,7 @@ Public Class frmDesign
 
     ''' <summary>
     ''' Offers to save unsaved changes to an open design file. Returns Yes after saving, No when
-    ''' declined, Cancel if saving throws, and the default DialogResult when there is nothing to
+    ''' declined, Cancel if saving fails, and the default DialogResult when there is nothing to
     ''' save. Callers test only for Cancel.
     ''' </summary>
     Private Function CheckDChanged() As System.Windows.Forms.DialogResult
@@ -629,7 +631,12 @@ Public Class frmDesign
                             WriteDFile(strDesignFile)
                     End Select
 
-                    CheckDChanged = Windows.Forms.DialogResult.Yes
+                    ' WriteDFile leaves blnDChanged set when the file was not written.
+                    If blnDChanged Then
+                        CheckDChanged = Windows.Forms.DialogResult.Cancel
+                    Else
+                        CheckDChanged = Windows.Forms.DialogResult.Yes
+                    End If
                 ElseIf r = Windows.Forms.DialogResult.No Then
                     CheckDChanged = Windows.Forms.DialogResult.No
                 Else

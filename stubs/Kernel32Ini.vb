@@ -28,7 +28,8 @@ Public Module Kernel32Ini
 
     ''' <summary>
     ''' Sets the key in the section, creating the file, the section and the key as needed and
-    ''' keeping every other line. Returns non-zero on success.
+    ''' keeping every other line. Returns non-zero on success and 0 when the file cannot be
+    ''' written, as the Windows function does.
     ''' </summary>
     Public Function WritePrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
         Dim lines As New List(Of String)
@@ -52,7 +53,11 @@ Public Module Kernel32Ini
                 lines.Insert(last + 1, entry)
             End If
         End If
-        File.WriteAllLines(lpFileName, lines, Encoding.Default)
+        Try
+            File.WriteAllLines(lpFileName, lines, Encoding.Default)
+        Catch ex As Exception
+            Return 0
+        End Try
         Return 1
     End Function
 

@@ -76,6 +76,37 @@ Public Class DesignTests
     End Sub
 
     <Fact>
+    Sub DesignFileThatCannotBeWrittenStaysUnsaved()
+        Dim f = StartMain()
+        Dim folder = IO.Path.Combine(strMyDocPath, "removed" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim dfl = IO.Path.Combine(folder, "label.dfl")
+        File.WriteAllLines(dfl, {"[Design]", "LMTop=5.0"})
+        Dim saveEnabled As Boolean
+        Dim dlg As frmDesign = Nothing
+        Using ui As New Answers(
+            Tap(Function(d) Design(d).MenuItemDOpen, Sub(d) dlg = Design(d)),
+            Sub(d) ChooseFile(dlg.OpenFileDialog1, dfl)(d),
+            Tap(Function(d) dlg.MenuItemDSave, Sub(d)
+                                                   Directory.Delete(folder, True)
+                                                   dlg.nudLabelMarginTop.Value = 9D
+                                               End Sub),
+            Reply(DialogResult.OK),
+            Press("O K", Sub(d) saveEnabled = dlg.MenuItemDSave.Enabled),
+            Reply(DialogResult.Yes),
+            Reply(DialogResult.OK),
+            Press("キャンセル"))
+            f.btnDesign.PerformClick()
+            Assert.Equal(0, ui.Remaining)
+            Assert.Contains("発生場所:dlgDesign.WriteFile", ui.Seen(3))
+            Assert.Contains("発生場所:dlgDesign.WriteFile", ui.Seen(6))
+        End Using
+        Assert.True(saveEnabled)
+        Assert.NotEqual("9", strLabelMarginTop)
+        f.Hide()
+    End Sub
+
+    <Fact>
     Sub ResetThisTabAndPreview()
         Dim f = StartMain()
         Dim seen As String = Nothing
