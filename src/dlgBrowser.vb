@@ -13,11 +13,13 @@ Public Class dlgBrowser
         End If
 
 
-        ' A stored path is kept only if the file still exists; otherwise the path is cleared.
+        ' A stored path is kept only if the file still exists; otherwise the path is cleared and
+        ' the print browser is used.
         If lblBRPath.Text <> "" And Dir(lblBRPath.Text) <> "" Then
             strBrowserPath = lblBRPath.Text
         Else
             strBrowserPath = ""
+            bytUsedBrowser = 0
             RadioButton1.Checked = True
             RadioButton2.Text = "その他のブラウザ"
         End If

@@ -128,12 +128,16 @@ Public Class frmDesign
     End Sub
 
     ''' <summary>
-    ''' Writes the controls back into the shared design globals. A failure partway, e.g. CInt on an
-    ''' empty cmbSDiv.Text, leaves the fields already assigned changed and the rest as they were.
+    ''' Writes the controls back into the shared design globals. The divisions are converted first,
+    ''' so that CInt on an empty cmbSDiv.Text fails before any field has changed.
     ''' </summary>
     Private Sub SetValues()
         Try
 
+            ' CInt fails when no item is selected. cmbSDiv offers 1 to 6 labels per row and
+            ' cmbLDiv 1 to 12 rows per page.
+            intSDivision = CInt(cmbSDiv.Text)
+            intLDivision = CInt(cmbLDiv.Text)
             strFontFamily = cmbFontFamily.Text
             strFontSize(0) = lblSize0.Text
             strFontSize(1) = lblSize1.Text
@@ -150,10 +154,6 @@ Public Class frmDesign
             strFontAlign(2) = lblAlign2.Text
             strFontAlign(3) = lblAlign3.Text
             strFontAlign(4) = lblAlign4.Text
-            ' CInt fails when no item is selected. cmbSDiv offers 1 to 6 labels per row and
-            ' cmbLDiv 1 to 12 rows per page.
-            intSDivision = CInt(cmbSDiv.Text)
-            intLDivision = CInt(cmbLDiv.Text)
             strLabelHeight = nudLabelHeight.Value
             strLabelWidth = nudLabelWidth.Value
             strLabelMarginTop = nudLabelMarginTop.Value
@@ -910,11 +910,11 @@ Public Class frmDesign
                 .Title = "デザインファイルを開く"
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     strDesignFile = .FileName
+                Else
+                    Exit Sub
                 End If
             End With
 
-            ' If the dialog was cancelled, strDesignFile keeps its earlier value, so an already
-            ' open design is read again from disk. With no design open, nothing happens.
             If strDesignFile = "" Then
                 Exit Sub
             End If

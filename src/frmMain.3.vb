@@ -137,6 +137,11 @@ Partial Public Class frmMain
                     btnDown.Enabled = True
                     MenuItemListUp.Enabled = True
                     MenuItemListDown.Enabled = True
+                Else
+                    btnUp.Enabled = False
+                    btnDown.Enabled = False
+                    MenuItemListUp.Enabled = False
+                    MenuItemListDown.Enabled = False
                 End If
             Else
                 txtPerson.Text = ""

@@ -621,11 +621,11 @@ Partial Public Class frmMain
                 intDummyLabel = CInt(dlgL.cmbPrintStart.Text) - 1
                 SetLabelData()
                 MakeHtml()
-            End If
 
-            btnShow.Enabled = True
-            MenuItemShow.Enabled = True
-            btnShow.Select()
+                btnShow.Enabled = True
+                MenuItemShow.Enabled = True
+                btnShow.Select()
+            End If
 
         Catch ex As Exception
             MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
