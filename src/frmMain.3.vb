@@ -526,12 +526,14 @@ Partial Public Class frmMain
         Dim strDownOrganizationO, strDownZip, strDownAddress1 As String
         Dim strDownAddress2 As String
 
-        ' False truncates any existing file at s. Encoding.Default must stay the same as in
-        ' ReadFile, or non-ASCII text will not read back correctly.
-        Dim w As New StreamWriter(s, False, System.Text.Encoding.Default)
+        Dim w As StreamWriter = Nothing
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         Try
+            ' False truncates any existing file at s. Encoding.Default must stay the same as in
+            ' ReadFile, or non-ASCII text will not read back correctly. Opened inside Try, so a
+            ' file that cannot be written is reported below and the list stays unsaved.
+            w = New StreamWriter(s, False, System.Text.Encoding.Default)
             'フィールドの順番は(宛名,敬称:個人,組織,敬称:組織,〒,住所1,住所2)
             With ListView1
                 For i = 0 To .Items.Count - 1
@@ -574,7 +576,7 @@ Partial Public Class frmMain
                             "エラー内容:" & ex.Message, _
                             "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            w.Close()
+            If w IsNot Nothing Then w.Close()
             Cursor.Current = System.Windows.Forms.Cursors.AppStarting
         End Try
     End Sub

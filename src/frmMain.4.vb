@@ -16,7 +16,7 @@ Partial Public Class frmMain
             If blnChanged = True Then
 
                 ' Returns Yes after the save branch, No to discard, Cancel to stay (also when the
-                ' Save As dialog is cancelled), and Ignore when nothing changed or an error
+                ' save branch saved nothing), and Ignore when nothing changed or an error
                 ' occurred. Closing treats every result except Cancel as permission to close.
                 dlgR = MessageBox.Show("変更を保存しますか?", "変更確認", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 If dlgR = DialogResult.Yes Then
@@ -36,15 +36,17 @@ Partial Public Class frmMain
                                 If .ShowDialog() = DialogResult.OK Then
                                     WriteFile(.FileName)
                                     strCsvFileName = .FileName
-                                Else
-                                    CheckChanged = DialogResult.Cancel
-                                    Exit Function
                                 End If
                             End With
                         Case Else
                             WriteFile(strCsvFileName)
                     End Select
-                    CheckChanged = DialogResult.Yes
+                    ' blnChanged stays set when Save As was cancelled or the file was not written.
+                    If blnChanged Then
+                        CheckChanged = DialogResult.Cancel
+                    Else
+                        CheckChanged = DialogResult.Yes
+                    End If
                     Exit Function
                 ElseIf dlgR = DialogResult.No Then
                     CheckChanged = DialogResult.No

@@ -65,7 +65,7 @@ Public Class AddressBookTests
     End Sub
 
     <Fact>
-    Sub FileThatCannotBeReadIsReported()
+    Sub FileThatCannotBeReadOrWrittenIsReported()
         Dim f = StartMain()
         Dim path = IO.Path.Combine(strMyDocPath, "locked.csv")
         File.WriteAllText(path, """A""")
@@ -76,6 +76,27 @@ Public Class AddressBookTests
             End Using
         End Using
         Assert.Equal(0, f.ListView1.Items.Count)
+
+        ' The book's folder is gone: Save reports it, and closing with Yes keeps the window.
+        Dim folder = IO.Path.Combine(strMyDocPath, "removed" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim book = IO.Path.Combine(folder, "book.csv")
+        File.WriteAllLines(book, {EntryA}, Text.Encoding.Default)
+        SetField(f, "strCsvFileName", book)
+        Invoke(f, "ReadFile")
+        Directory.Delete(folder, True)
+        f.txtPerson.Text = "B"
+        Using ui As New Answers(Reply(DialogResult.Yes), Reply(DialogResult.OK))
+            f.btnRegist.PerformClick()
+            f.MenuItemSaveFile.PerformClick()
+            Assert.Contains("発生場所:frmMain.WriteFile", ui.Seen(1))
+        End Using
+        Dim e As New ComponentModel.CancelEventArgs
+        Using ui As New Answers(Reply(DialogResult.Yes), Reply(DialogResult.OK))
+            Invoke(f, "OnClosing", e)
+            Assert.Contains("発生場所:frmMain.WriteFile", ui.Seen(1))
+        End Using
+        Assert.True(e.Cancel)
         f.Hide()
     End Sub
 End Class
