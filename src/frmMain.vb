@@ -1,3 +1,6 @@
+'//----------------------------------------------------------------------'//
+'　Rendalor Makerの「frmMain.vb」.
+'//----------------------------------------------------------------------'//
 Imports Microsoft.VisualBasic.FileIO
 
 Partial Public Class frmMain

@@ -1,7 +1,0 @@
-'//----------------------------------------------------------------------'//
-'　Rendalor Makerの「frmMain.vb」.
-'//----------------------------------------------------------------------'//
-Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
-End Class
