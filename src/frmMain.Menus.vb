@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.ComponentModel.Component
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -12,9 +11,8 @@ Partial Public Class frmMain
 
         ' With an empty list there is nothing to save, so no dialog is shown.
         If ListView1.Items.Count = 0 Then
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("保存するデータがありません.", "はいぱー宛名ラベル作成 EX", _
-                            MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("保存するデータがありません.", "はいぱー宛名ラベル作成 EX", _
+                MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 
@@ -38,16 +36,15 @@ Partial Public Class frmMain
                     'ファイルを保存する
                     strCsvFileName = .FileName
                     'ファイルに書き込む
-                    WriteFile((.FileName))
+                    WriteFile(.FileName)
                 Else
                     Exit Sub
                 End If
             End With
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuSaveAs_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuSaveAs_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -63,9 +60,8 @@ Partial Public Class frmMain
 
         ' Searching needs at least one item, so the dialog is never opened on an empty list.
         If ListView1.Items.Count = 0 Then
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("検索するデータがありません", "はいぱー宛名ラベル作成 EX", _
-                                        MessageBoxButtons.OK)
+            MessageBox.Show("検索するデータがありません", "はいぱー宛名ラベル作成 EX", _
+                            MessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -92,10 +88,9 @@ Partial Public Class frmMain
 
         Catch ex As Exception
 
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.Menuitemfind_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.Menuitemfind_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -141,11 +136,10 @@ Partial Public Class frmMain
 
         Catch ex As Exception
 
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuDesign_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", _
-                                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuDesign_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             f.Dispose()
         End Try
@@ -172,11 +166,10 @@ Partial Public Class frmMain
 
         Catch ex As Exception
 
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuListFontSize_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", _
-                                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuListFontSize_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             f.Dispose()
         End Try
@@ -187,9 +180,8 @@ Partial Public Class frmMain
     Private Sub MenuItemMake_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemMake.Click
         ' Labels are built only when the list has entries.
         If ListView1.Items.Count = 0 Then
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("作成するデータがありません", "はいぱー宛名ラベル作成 EX", _
-                            MessageBoxButtons.OK)
+            MessageBox.Show("作成するデータがありません", "はいぱー宛名ラベル作成 EX", _
+                MessageBoxButtons.OK)
             Exit Sub
         End If
         MakeLabel()
@@ -209,10 +201,9 @@ Partial Public Class frmMain
             Help.ShowHelp(New System.Windows.Forms.Control, Application.StartupPath & "\halmakerEx.chm")
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuHelp_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuHelp_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -226,10 +217,9 @@ Partial Public Class frmMain
             f.ShowDialog(Me)
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuVersion_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuVersion_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
             f.Dispose()
@@ -244,9 +234,8 @@ Partial Public Class frmMain
             System.Diagnostics.Process.Start(Application.StartupPath & "\Readme.txt")
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("Readme.txt を開くことができませんでした.", "ReadMeを開く", _
-                            MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Readme.txt を開くことができませんでした.", "ReadMeを開く", _
+                MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
@@ -269,11 +258,10 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuReg_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", _
-                                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuReg_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
             f.Dispose()
@@ -303,11 +291,10 @@ Partial Public Class frmMain
             End With
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuCheckAll_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", _
-                                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuCheckAll_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -328,11 +315,10 @@ Partial Public Class frmMain
             End With
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.MenuCheckOff_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", _
-                                        MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.MenuCheckOff_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", _
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -344,31 +330,27 @@ Partial Public Class frmMain
     End Sub
 
     '　WEBサイトへ
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuWebSite.Click
-        Dim bRes As Boolean
+    Private Sub MnuWebSite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuWebSite.Click
         Try
-            bRes = f_OpenUrl("http://www.hyperlabel.example/", Me)
+            f_OpenUrl("http://www.hyperlabel.example/", Me)
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.mnuWebSite_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.mnuWebSite_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuZipData.Click
-        Dim bRes As Boolean
+    Private Sub MnuZipData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuZipData.Click
 
         Try
-            bRes = f_OpenUrl("http://www.hyperlabel.example/download/index.html#hal", Me)
+            f_OpenUrl("http://www.hyperlabel.example/download/index.html#hal", Me)
 
         Catch ex As Exception
-            Dim MsgReturn As Integer
-            MsgReturn = MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
-                                        "発生場所:frmMain.mnuZipData_Click" & vbCrLf & _
-                                        "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbCrLf & _
+                            "発生場所:frmMain.mnuZipData_Click" & vbCrLf & _
+                            "エラー内容:" & ex.Message, "エラー情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
