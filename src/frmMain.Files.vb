@@ -277,7 +277,7 @@ Partial Public Class frmMain
             If strCsvFileName <> "" Then
                 Me.Text = "はいぱー宛名ラベル作成 EX [" & Dir(strCsvFileName) & "]"
 
-                StatusBarPanel2.Text = "出力件数: " & CType(ListView1.Items.Count, String)
+                StatusBarPanel2.Text = "出力件数: " & ListView1.Items.Count
                 StatusBarPanel3.Text = strCsvFileName
             End If
             ' A freshly loaded file counts as unchanged, so Save stays disabled until an edit.
@@ -320,30 +320,30 @@ Partial Public Class frmMain
                 For i = 0 To 6
                     lngRet = WritePrivateProfileString("ColWidth", CType(i, String), CType(.Columns(i + 1).Width, String), strIniFile)
                 Next
-                lngRet = WritePrivateProfileString("ColWidth", CType(7, String), CType(.Columns(0).Width, String), strIniFile)
+                lngRet = WritePrivateProfileString("ColWidth", "7", CType(.Columns(0).Width, String), strIniFile)
             End With
             'デザイン
             lngRet = WritePrivateProfileString("Design", "FontFamily", strFontFamily, strIniFile)
             For i = 0 To 4
-                lngRet = WritePrivateProfileString("Design", "FontSize" & CType(i, String), CType(strFontSize(i), String), strIniFile)
-                lngRet = WritePrivateProfileString("Design", "FontStyle" & CType(i, String), CType(strFontStyle(i), String), strIniFile)
-                lngRet = WritePrivateProfileString("Design", "FontAlign" & CType(i, String), CType(strFontAlign(i), String), strIniFile)
+                lngRet = WritePrivateProfileString("Design", "FontSize" & i, strFontSize(i), strIniFile)
+                lngRet = WritePrivateProfileString("Design", "FontStyle" & i, strFontStyle(i), strIniFile)
+                lngRet = WritePrivateProfileString("Design", "FontAlign" & i, strFontAlign(i), strIniFile)
             Next
             lngRet = WritePrivateProfileString("Design", "SDiv", CType(intSDivision, String), strIniFile)
             lngRet = WritePrivateProfileString("Design", "LDiv", CType(intLDivision, String), strIniFile)
-            lngRet = WritePrivateProfileString("Design", "LabelHeight", CType(strLabelHeight, String), strIniFile)
+            lngRet = WritePrivateProfileString("Design", "LabelHeight", strLabelHeight, strIniFile)
             ' The key "LlabelWidth" must match the spelling GetInitialFile reads, or the stored
             ' width is lost on the next start.
-            lngRet = WritePrivateProfileString("Design", "LlabelWidth", CType(strLabelWidth, String), strIniFile)
-            lngRet = WritePrivateProfileString("Design", "LMTop", CType(strLabelMarginTop, String), strIniFile)
-            lngRet = WritePrivateProfileString("Design", "LMLeft", CType(strLabelMarginLeft, String), strIniFile)
+            lngRet = WritePrivateProfileString("Design", "LlabelWidth", strLabelWidth, strIniFile)
+            lngRet = WritePrivateProfileString("Design", "LMTop", strLabelMarginTop, strIniFile)
+            lngRet = WritePrivateProfileString("Design", "LMLeft", strLabelMarginLeft, strIniFile)
             lngRet = WritePrivateProfileString("Design", "OPA", CType(bytOutputAdd2, String), strIniFile)
             lngRet = WritePrivateProfileString("Design", "OPO", CType(bytOutputOrg, String), strIniFile)
             lngRet = WritePrivateProfileString("Design", "TDP", CType(bytTDPadding, String), strIniFile)
-            lngRet = WritePrivateProfileString("Design", "LineInterval", CType(strTDPadding, String), strIniFile)
+            lngRet = WritePrivateProfileString("Design", "LineInterval", strTDPadding, strIniFile)
             lngRet = WritePrivateProfileString("List", "FSize", CType(intListFontSize, String), strIniFile)
             lngRet = WritePrivateProfileString("BR", "Used", CType(bytUsedBrowser, String), strIniFile)
-            lngRet = WritePrivateProfileString("BR", "Path", CType(strBrowserPath, String), strIniFile)
+            lngRet = WritePrivateProfileString("BR", "Path", strBrowserPath, strIniFile)
 
         Catch ex As Exception
             ' Error 5 is cleared without a message. Any other error is reported with its number.
@@ -352,7 +352,7 @@ Partial Public Class frmMain
             Else
                 MessageBox.Show("ご迷惑をおかけします.エラーが発生しました." & vbNewLine & _
                                 "発生場所:frmMain.SetInitialFile" & vbNewLine & _
-                                "エラー№:" & CType(Err.Number, String) & vbNewLine & _
+                                "エラー№:" & Err.Number & vbNewLine & _
                                 "エラー内容:" & ex.Message, _
                                 "エラー情報:", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Err.Clear()
@@ -398,10 +398,10 @@ Partial Public Class frmMain
             strLabelWidth = "86.0"
             strLabelMarginTop = "5.0"
             strLabelMarginLeft = "5.0"
-            bytOutputAdd2 = CType(1, Byte)
-            bytOutputOrg = CType(1, Byte)
+            bytOutputAdd2 = 1
+            bytOutputOrg = 1
             intListFontSize = 9
-            bytTDPadding = CType(1, Byte)
+            bytTDPadding = 1
             strTDPadding = "2.0"
 
             'レイアウト情報
@@ -412,7 +412,7 @@ Partial Public Class frmMain
                 End If
             Next
 
-            lngRet = GetPrivateProfileString("ColWidth", CType(7, String), "", strBuffer, strBuffer.Capacity, strIniFile)
+            lngRet = GetPrivateProfileString("ColWidth", "7", "", strBuffer, strBuffer.Capacity, strIniFile)
             If strBuffer.ToString <> "" Then
                 strColWidth(7) = strBuffer.ToString
             End If
@@ -422,15 +422,15 @@ Partial Public Class frmMain
             strFontFamily = strBuffer.ToString
 
             For i = 0 To 4
-                lngRet = GetPrivateProfileString("Design", "FontSize" & CType(i, String), "", strBuffer, strBuffer.Capacity, strIniFile)
+                lngRet = GetPrivateProfileString("Design", "FontSize" & i, "", strBuffer, strBuffer.Capacity, strIniFile)
                 If strBuffer.ToString <> "" Then
                     strFontSize(i) = strBuffer.ToString
                 End If
-                lngRet = GetPrivateProfileString("Design", "FontStyle" & CType(i, String), "", strBuffer, strBuffer.Capacity, strIniFile)
+                lngRet = GetPrivateProfileString("Design", "FontStyle" & i, "", strBuffer, strBuffer.Capacity, strIniFile)
                 If strBuffer.ToString <> "" Then
                     strFontStyle(i) = strBuffer.ToString
                 End If
-                lngRet = GetPrivateProfileString("Design", "FontAlign" & CType(i, String), "", strBuffer, strBuffer.Capacity, strIniFile)
+                lngRet = GetPrivateProfileString("Design", "FontAlign" & i, "", strBuffer, strBuffer.Capacity, strIniFile)
                 If strBuffer.ToString <> "" Then
                     strFontAlign(i) = strBuffer.ToString
                 End If

@@ -196,7 +196,7 @@ Partial Public Class frmMain
             ' labels per sheet after CInt's rounding. With 24 labels per sheet and intCount 30,
             ' 1.25 becomes 1, giving pages 0 and 1. Any row that starts once j has reached
             ' intCount is skipped by the check in the row loop.
-            For intPage = 0 To Int(CInt(intCount / (intSDivision * intLDivision)))
+            For intPage = 0 To CInt(intCount / (intSDivision * intLDivision))
 
                 'ページまたぎのラベルがなければ改ページ無しのテーブルタグ出力
                 If (intPage + 1) * (intLDivision * intSDivision) <= intCount Then
