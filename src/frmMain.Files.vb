@@ -538,15 +538,15 @@ Partial Public Class frmMain
             With ListView1
                 For i = 0 To .Items.Count - 1
 
-                    ' Chr(&H22) is a double quote. Each field is wrapped in quotes, and the input
-                    ' handlers keep commas and quotes out of the fields.
-                    strDownPerson = Chr(&H22) & .Items(i).SubItems(1).Text & Chr(&H22)
-                    strDownPersonO = Chr(&H22) & .Items(i).SubItems(2).Text & Chr(&H22)
-                    strDownOrganization = Chr(&H22) & .Items(i).SubItems(3).Text & Chr(&H22)
-                    strDownOrganizationO = Chr(&H22) & .Items(i).SubItems(4).Text & Chr(&H22)
-                    strDownZip = Chr(&H22) & .Items(i).SubItems(5).Text & Chr(&H22)
-                    strDownAddress1 = Chr(&H22) & .Items(i).SubItems(6).Text & Chr(&H22)
-                    strDownAddress2 = Chr(&H22) & .Items(i).SubItems(7).Text & Chr(&H22)
+                    ' Each field is wrapped in double quotes, and the input handlers keep commas and
+                    ' quotes out of the fields.
+                    strDownPerson = ControlChars.Quote & .Items(i).SubItems(1).Text & ControlChars.Quote
+                    strDownPersonO = ControlChars.Quote & .Items(i).SubItems(2).Text & ControlChars.Quote
+                    strDownOrganization = ControlChars.Quote & .Items(i).SubItems(3).Text & ControlChars.Quote
+                    strDownOrganizationO = ControlChars.Quote & .Items(i).SubItems(4).Text & ControlChars.Quote
+                    strDownZip = ControlChars.Quote & .Items(i).SubItems(5).Text & ControlChars.Quote
+                    strDownAddress1 = ControlChars.Quote & .Items(i).SubItems(6).Text & ControlChars.Quote
+                    strDownAddress2 = ControlChars.Quote & .Items(i).SubItems(7).Text & ControlChars.Quote
 
                     w.WriteLine(strDownPerson & "," & _
                                 strDownPersonO & "," & _
