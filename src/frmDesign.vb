@@ -685,12 +685,12 @@ Public Class frmDesign
         Dim strAddress2 As String           '住所２作成用
         Dim strOrgName As String            '組織名作成用
         Dim strFamily As String             'フォント名作成用
-        Dim s2() As String                  'fontsyle(i字形のみ) から作成
-        Dim s3() As String                  'fontalign(i字形のみ) から作成
+        Dim strF() As String                'fontsyle(i字形のみ) から作成
+        Dim strA() As String                'fontalign(i字形のみ) から作成
         Dim strTDP As String                'TD padding用
 
-        ReDim s2(4)
-        ReDim s3(4)
+        ReDim strF(4)
+        ReDim strA(4)
 
         Try
             '住所2,組織名の作成選択あればa(f)
@@ -718,28 +718,28 @@ Public Class frmDesign
             For i = 0 To 4
                 ' Builds the style, variant and weight parts of the CSS font shorthand, in that
                 ' order. For 太字 at size 5.0 in MS UI Gothic the rule becomes font:normal normal
-                ' bold 5.0mm "MS UI Gothic". A style text that matches no case leaves s2(i)
+                ' bold 5.0mm "MS UI Gothic". A style text that matches no case leaves strF(i)
                 ' Nothing, which concatenates as an empty string and leaves only size and family.
                 Select Case strPrFontStyle(i)
                     Case "太字"
-                        s2(i) = "normal normal bold "
+                        strF(i) = "normal normal bold "
                     Case "斜体"
-                        s2(i) = "italic normal normal "
+                        strF(i) = "italic normal normal "
                     Case "太字/斜体"
-                        s2(i) = "italic normal bold "
+                        strF(i) = "italic normal bold "
                     Case "通常"
-                        s2(i) = "normal normal normal "
+                        strF(i) = "normal normal normal "
                 End Select
 
-                ' An alignment text that matches no case leaves s3(i) Nothing, which gives an
+                ' An alignment text that matches no case leaves strA(i) Nothing, which gives an
                 ' empty text-align value.
                 Select Case strPrFontAlign(i)
                     Case "右揃え"
-                        s3(i) = "right"
+                        strA(i) = "right"
                     Case "左揃え"
-                        s3(i) = "left"
+                        strA(i) = "left"
                     Case "中央揃え"
-                        s3(i) = "center"
+                        strA(i) = "center"
                 End Select
             Next
 
@@ -781,16 +781,16 @@ Public Class frmDesign
             'テーブルの設定
             s = s & "table.inside {width:100%; margin:0; }" & vbCrLf
             ' Sizes are in millimetres, as the font tab's heading states.
-            s = s & "td.area0 {font:" & s2(0) & strPrFontSize(0) & "mm " & strFamily & ";" & vbCrLf
-            s = s & "    text-align:" & s3(0) & ";  " & strTDP & "}" & vbCrLf
-            s = s & "td.area1 {font:" & s2(1) & strPrFontSize(1) & "mm " & strFamily & ";" & vbCrLf
-            s = s & "    text-align:" & s3(1) & ";  " & strTDP & "}" & vbCrLf
-            s = s & "td.area2 {font:" & s2(2) & strPrFontSize(2) & "mm " & strFamily & ";" & vbCrLf
-            s = s & "    text-align:" & s3(2) & ";  " & strTDP & "}" & vbCrLf
-            s = s & "td.area3 {font:" & s2(3) & strPrFontSize(3) & "mm " & strFamily & ";" & vbCrLf
-            s = s & "    text-align:" & s3(3) & ";  " & strTDP & "}" & vbCrLf
-            s = s & "td.area4 {font:" & s2(4) & strPrFontSize(4) & "mm " & strFamily & ";" & vbCrLf
-            s = s & "    text-align:" & s3(4) & ";  " & strTDP & "}" & vbCrLf
+            s = s & "td.area0 {font:" & strF(0) & strPrFontSize(0) & "mm " & strFamily & ";" & vbCrLf
+            s = s & "    text-align:" & strA(0) & ";  " & strTDP & "}" & vbCrLf
+            s = s & "td.area1 {font:" & strF(1) & strPrFontSize(1) & "mm " & strFamily & ";" & vbCrLf
+            s = s & "    text-align:" & strA(1) & ";  " & strTDP & "}" & vbCrLf
+            s = s & "td.area2 {font:" & strF(2) & strPrFontSize(2) & "mm " & strFamily & ";" & vbCrLf
+            s = s & "    text-align:" & strA(2) & ";  " & strTDP & "}" & vbCrLf
+            s = s & "td.area3 {font:" & strF(3) & strPrFontSize(3) & "mm " & strFamily & ";" & vbCrLf
+            s = s & "    text-align:" & strA(3) & ";  " & strTDP & "}" & vbCrLf
+            s = s & "td.area4 {font:" & strF(4) & strPrFontSize(4) & "mm " & strFamily & ";" & vbCrLf
+            s = s & "    text-align:" & strA(4) & ";  " & strTDP & "}" & vbCrLf
 
             'ファイルフッター書き込み
             s = s & "-->" & vbCrLf

@@ -231,7 +231,7 @@ Partial Public Class frmMain
         Dim r As New StreamReader(strCsvFileName, System.Text.Encoding.Default)
         Dim lngRow As Integer
         Dim lbuf As String
-        Dim downloadLine() As String
+        Dim strFields() As String
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         Try
@@ -249,22 +249,22 @@ Partial Public Class frmMain
                     ' becomes "A,様,,,,,," and splits into eight parts, of which parts 2 to 6 are
                     ' empty. A blank line gives seven empty fields.
                     lbuf = lbuf & ",,,,,,"
-                    downloadLine = Split(lbuf, ",")
+                    strFields = Split(lbuf, ",")
 
-                    'downloadLine: (0)宛名, (1)敬称:個人, (2)組織
+                    'strFields: (0)宛名, (1)敬称:個人, (2)組織
                     '              (3)敬称:組織, (4)郵便番号, (5)住所1, (6)住所2
 
                     .Items.Add("", lngRow)
                     ' SubItem n holds file field n-1, because SubItem 0 is the "No." column. Every
                     ' double quote is removed, so a field is read back without the quotes that
                     ' WriteFile puts around it.
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(0), """", ""))
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(1), """", ""))
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(2), """", ""))
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(3), """", ""))
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(4), """", ""))
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(5), """", ""))
-                    .Items(lngRow).SubItems.Add(Replace(downloadLine(6), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(0), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(1), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(2), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(3), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(4), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(5), """", ""))
+                    .Items(lngRow).SubItems.Add(Replace(strFields(6), """", ""))
                     lngRow = lngRow + 1
 
                 Loop

@@ -511,7 +511,7 @@ Partial Public Class frmMain
 
                 ' The search starts after the row of the last match and checks SubItems 1 to 7.
                 ' IndexOf(String) compares case-sensitively using the current culture.
-                For j = intFindCount + 1 To .Items.Count - 1
+                For j = intFindIndex + 1 To .Items.Count - 1
                     For i = 1 To 7
                         If .Items(j).SubItems(i).Text.IndexOf(strFind) > -1 Then
                             .Items(j).Selected = True
@@ -519,7 +519,7 @@ Partial Public Class frmMain
                             flgFind = 1
                             ' Remembering this row makes the next call continue from the row below
                             ' it.
-                            intFindCount = j
+                            intFindIndex = j
                             Exit For
                         End If
                     Next i
@@ -554,9 +554,9 @@ Partial Public Class frmMain
 
             With ListView1
 
-                ' j is decremented before use, so the first row examined is intFindCount itself.
-                ' If intFindCount is -1, the loop body never runs and the end message is shown.
-                j = intFindCount + 1
+                ' j is decremented before use, so the first row examined is intFindIndex itself.
+                ' If intFindIndex is -1, the loop body never runs and the end message is shown.
+                j = intFindIndex + 1
                 While j <> 0
                     j -= 1
                     For i = 1 To 7
@@ -566,7 +566,7 @@ Partial Public Class frmMain
                             flgFind = 1
                             ' Storing j - 1 makes the next reverse search start one row above this
                             ' match.
-                            intFindCount = j - 1
+                            intFindIndex = j - 1
                             Exit For
                         End If
                     Next i

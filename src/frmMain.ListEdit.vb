@@ -620,32 +620,32 @@ Partial Public Class frmMain
 
 #Region "AppDataFile Copy"
     Private Sub AppDataFilesCopy()
-        Dim strZipPath_ As String
-        Dim strCopyPath_ As String
-        Dim strFiles_ As String() = Nothing
-        Dim strFullName_ As String
+        Dim strSourcePath As String
+        Dim strCopyPath As String
+        Dim strFiles As String() = Nothing
+        Dim strFullName As String
         Try
             ' 郵便番号データファイルのパス
-            strZipPath_ = Application.StartupPath & "\Zip\"
-            strCopyPath_ = strAppDataPath & "\Zip\"
+            strSourcePath = Application.StartupPath & "\Zip\"
+            strCopyPath = strAppDataPath & "\Zip\"
 
             ' AppDataに郵便番号データファイルがない場合（最初だけ作る）
-            If Not System.IO.Directory.Exists(strCopyPath_) Then
-                System.IO.Directory.CreateDirectory(strCopyPath_)
+            If Not System.IO.Directory.Exists(strCopyPath) Then
+                System.IO.Directory.CreateDirectory(strCopyPath)
 
                 ' 郵便番号データファイルが存在しない場合
-                If Not System.IO.Directory.Exists(strZipPath_) Then
+                If Not System.IO.Directory.Exists(strSourcePath) Then
                     ' 何もしない
                 Else
                     ' 郵便番号データファイルがある場合はコピー
 
                     ' ファイル名を取得するため、アプリケーションパス直下以外を読み込まない
-                    strFiles_ = System.IO.Directory.GetFiles(strZipPath_)
+                    strFiles = System.IO.Directory.GetFiles(strSourcePath)
 
                     ' ファイル数分スルーループ
-                    For Each strFullName_ In strFiles_
+                    For Each strFullName In strFiles
                         '  コピー
-                        System.IO.File.Copy(strFullName_, strCopyPath_ & System.IO.Path.GetFileName(strFullName_), True)
+                        System.IO.File.Copy(strFullName, strCopyPath & System.IO.Path.GetFileName(strFullName), True)
                     Next
 
                 End If

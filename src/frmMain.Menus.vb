@@ -70,11 +70,11 @@ Partial Public Class frmMain
 
         Try
             If ListView1.SelectedItems.Count = 0 Then
-                intFindCount = -1
+                intFindIndex = -1
             Else
                 ' Starts one before the selected item, or -1 when nothing is selected. For
                 ' example, a selected item at index 4 stores 3.
-                intFindCount = ListView1.SelectedItems(0).Index - 1
+                intFindIndex = ListView1.SelectedItems(0).Index - 1
             End If
 
             ' The find dialog is shown modeless, so disabling this menu stops a second one from

@@ -117,7 +117,7 @@ Partial Public Class frmMain
     Private sAdd2() As String
     Private sPsn() As String
     Private sOrg() As String
-    Private intFindCount As Integer
+    Private intFindIndex As Integer
     Private blnCancelAll As Boolean
 #End Region
 
